@@ -1,0 +1,29 @@
+Imports System.Runtime.InteropServices
+Imports System.Diagnostics
+
+Module OTModule
+    Private Declare Function PostMessage Lib "User" Alias "PostMessage" (ByVal hWnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As String) As Integer
+    Private Declare Function FindWindow Lib "User" Alias "FindWindow" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
+    Private Const WM_QUIT As Integer = 18
+    ''' <summary>
+    ''' Names are compared ignoring case, and the search stops at the first match, so with Kill only
+    ''' one process is ended even if several share the name.
+    ''' </summary>
+    Public Function IsRunning(ByVal Name As String, Optional ByVal Kill As Boolean = False)
+        Dim Pros As Process() = Process.GetProcesses
+        For Each Pro As Process In Pros
+            If Pro.ProcessName.ToLower = Name.ToLower Then
+
+                If Kill Then
+                    ' Kill can throw if the process has already exited or access is denied.
+                    Pro.Kill()
+                End If
+                Return True
+            End If
+        Next
+        Return False
+
+    End Function
+
+
+End Module
