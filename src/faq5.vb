@@ -1,0 +1,3 @@
+Public Class faq5
+
+End Class
