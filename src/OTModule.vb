@@ -17,6 +17,8 @@ Module OTModule
                 If Kill Then
                     ' Kill can throw if the process has already exited or access is denied.
                     Pro.Kill()
+                    ' Waiting lets a check right after the kill see the server gone and start it again.
+                    Pro.WaitForExit()
                 End If
                 Return True
             End If
