@@ -19,6 +19,7 @@ namespace Mono.WebKit
     {
         IntPtr handle;
         IDocument document;
+        string current;
 
         public bool Load(IntPtr handle, int width, int height)
         {
@@ -28,6 +29,7 @@ namespace Mono.WebKit
 
         public void Go(string url)
         {
+            current = url;
             // Started on the control's thread, so the answer comes back on it too.
             WebClient client = new WebClient();
             client.DownloadStringCompleted += delegate (object sender, DownloadStringCompletedEventArgs e) {
@@ -86,8 +88,10 @@ namespace Mono.WebKit
         public bool Back() { return false; }
         public bool Forward() { return false; }
         public void Home() { }
-        public void Reload() { }
-        public void Reload(ReloadOption option) { }
+        // The control's Refresh, which Windows Forms also calls when the form is refreshed, drops
+        // the document and asks for the page again.
+        public void Reload() { Reload(ReloadOption.None); }
+        public void Reload(ReloadOption option) { if (current != null) Go(current); }
         public void Stop() { }
         public void Go(int offset) { }
         public void Go(int offset, bool relative) { }
