@@ -135,9 +135,10 @@ CheckUpdate:
         wb.Navigate("http://www.telrebex.example", "1")
     End Sub
 
-    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
-        ' This reloads the saved values whenever focus enters the group, replacing text typed
-        ' earlier but not yet saved.
+    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage3.Enter
+        ' This reloads the saved values whenever focus enters the group from outside, replacing text
+        ' typed earlier but not yet saved. It follows the Settings tab, which holds only this group:
+        ' Mono raises the group's own Enter at every move between its boxes.
         txtSName.Text = My.Settings.SName
         txtSFolder.Text = My.Settings.SFolder
     End Sub

@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Plays the user: presses the named button of each message box that opens (OK where none is
-''' named for its title), keeps what each box said as "title: text", and picks a file in a file
+''' named for its title, else its last), keeps what each box said as "title: text", and picks a file in a file
 ''' dialog when asked to.
 ''' </summary>
 Friend Class Person
@@ -41,9 +41,11 @@ Friend Class Person
             If box.GetType().Name = "MessageBoxForm" AndAlso box.Visible AndAlso answered.Add(box) Then
                 Boxes.Add(box.Text & ": " & CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
                 Dim wanted As String = If(answers.ContainsKey(box.Text), answers(box.Text), "OK")
-                For Each button As Control In box.Controls
-                    If button.Text = wanted Then CType(button, Button).PerformClick()
-                Next
+                Dim buttons As List(Of Button) = box.Controls.OfType(Of Button)().ToList()
+                Dim pressed As Button = buttons.Find(Function(button) button.Text = wanted)
+                ' A box nobody expected gets its last button (No or Cancel), so no test waits on it.
+                If pressed Is Nothing Then pressed = buttons(buttons.Count - 1)
+                pressed.PerformClick()
                 Return
             End If
         Next

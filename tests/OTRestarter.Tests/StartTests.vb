@@ -11,18 +11,23 @@ Public Class StartTests
         Return form
     End Function
 
-    ''' <summary>Starts the program as its entry point does; user acts once the main window is shown.</summary>
+    ''' <summary>
+    ''' Starts the program as its entry point does, with the main window My.Forms holds for it;
+    ''' user acts once that window has loaded. What fails there closes it and fails the test.
+    ''' </summary>
     Private Shared Sub RunProgram(ByVal user As Action(Of main))
-        Dim seen As main = Nothing
-        Dim idle As EventHandler = Sub()
-                                       Dim form As main = CType(Application.OpenForms("main"), main)
-                                       If form Is Nothing OrElse form Is seen Then Return
-                                       seen = form
-                                       AddHandler form.Shown, Sub() user(form)
-                                   End Sub
-        AddHandler Application.Idle, idle
+        Dim form As main = OTRestarter.My.Forms.main
+        Dim failure As Exception = Nothing
+        If user IsNot Nothing Then AddHandler form.Load, Sub() form.BeginInvoke(New MethodInvoker(Sub()
+                                                                           Try
+                                                                               user(form)
+                                                                           Catch ex As Exception
+                                                                               failure = ex
+                                                                               form.Close()
+                                                                           End Try
+                                                                       End Sub))
         OTRestarter.My.Application.Run(New String() {})
-        RemoveHandler Application.Idle, idle
+        If failure IsNot Nothing Then Throw New Exception("The user's part failed", failure)
     End Sub
 
     <Fact>
@@ -34,10 +39,16 @@ Public Class StartTests
             RunProgram(Sub(form)
                            Assert.Same(form.TabPage3, form.TabControl1.SelectedTab)
                            Assert.Equal(333, form.Height)
+                           ' Focus moves from box to box as a person's clicks move it.
+                           form.txtSName.Focus()
+                           form.txtSName.Text = "OTServ"
+                           form.Button1.Focus()
                            person.Pick(form.SFolder, chosen)
                            form.Button1.PerformClick()
                            Assert.Equal(chosen, form.txtSFolder.Text)
+                           form.cb_CHUPDSTRT.Focus()
                            form.cb_CHUPDSTRT.Checked = False
+                           form.cmdSaveS.Focus()
                            form.cmdSaveS.PerformClick()
                            form.Close()
                        End Sub)
@@ -53,7 +64,7 @@ Public Class StartTests
     Public Sub NoToTheFirstStartWarningEndsTheProgram()
         OTRestarter.My.Settings.Reset()
         Using person As New Person("Warning!", "No")
-            RunProgram(Sub(form) Return)
+            RunProgram(Nothing)
             Assert.Equal("ERROR!: PROGRAM SHUTDOWN : NO SETTINGS CONFIGURED", person.Boxes(1))
         End Using
     End Sub
