@@ -2,8 +2,8 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Plays the user: presses the named button of each message box that opens (OK where none is
-''' named for its title, else its last), keeps what each box said as "title: text", and picks a file in a file
-''' dialog when asked to.
+''' named for its title, else its last), keeps what each box said as "title: text", and picks a
+''' file in a file dialog when asked to.
 ''' </summary>
 Friend Class Person
     Implements IDisposable
