@@ -10,7 +10,9 @@ Module OTModule
     ''' one process is ended even if several share the name.
     ''' </summary>
     Public Function IsRunning(ByVal Name As String, Optional ByVal Kill As Boolean = False)
-        Dim Pros As Process() = Process.GetProcesses
+        ' By name: on Mono, reading the name of any process that has exited since the list was taken
+        ' throws, which GetProcessesByName skips.
+        Dim Pros As Process() = Process.GetProcessesByName(Name)
         For Each Pro As Process In Pros
             If Pro.ProcessName.ToLower = Name.ToLower Then
 

@@ -79,5 +79,16 @@ Public Class RestartTests
         Assert.Equal(False, OTModule.IsRunning("NoSuchServer"))
         Assert.Equal(True, OTModule.IsRunning("OTSERV", True))
         Assert.True(server.WaitForExit(5000))
+        ' Processes that end while the search runs, as on any busy machine, do not make it throw.
+        Dim until As Date = Date.Now.AddSeconds(3)
+        Dim others As New Threading.Thread(Sub()
+                                               While Date.Now < until
+                                                   Process.Start("true").WaitForExit()
+                                               End While
+                                           End Sub)
+        others.Start()
+        While others.IsAlive
+            Assert.Equal(False, OTModule.IsRunning("NoSuchServer"))
+        End While
     End Sub
 End Class
