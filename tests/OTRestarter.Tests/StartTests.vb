@@ -63,6 +63,9 @@ Public Class StartTests
     <Fact>
     Public Sub NoToTheFirstStartWarningEndsTheProgram()
         OTRestarter.My.Settings.Reset()
+        ' Load goes on to the update check after closing the window; the program's process ends
+        ' there, but the test host does not, so the check is off lest a later test meet its box.
+        OTRestarter.My.Settings.CHKUPDSTRT = "False"
         Using person As New Person("Warning!", "No")
             RunProgram(Nothing)
             Assert.Equal("ERROR!: PROGRAM SHUTDOWN : NO SETTINGS CONFIGURED", person.Boxes(1))
