@@ -193,22 +193,26 @@ CheckUpdate:
     End Sub
 
     Private Sub vCheck_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vCheck.Tick
-        ' Only a page title of exactly "V2.0.3" counts as current. Any other title, including an
-        ' empty one when the page has not loaded within the 10 second vCheck interval, is reported
-        ' as a new version.
+        ' Only a page title of exactly "V2.0.3" counts as current. An empty title, when the page has
+        ' not loaded within the 10 second vCheck interval, is reported as a failed check; any other
+        ' title as a new version.
         If WB.DocumentTitle = "V2.0.3" Then
             PB_DP.Value = 100
             txtDUpdate.Text = txtDUpdate.Text & vbCrLf & "::: LATEST VERSION = V2.0.3 :::"
             txtDUpdate.Text = txtDUpdate.Text & vbCrLf & "There is no new version."
             vCheck.Enabled = False
+        ElseIf WB.DocumentTitle = "" Then
+            txtDUpdate.Text = txtDUpdate.Text & vbCrLf & "- Could not load the version information."
+            vCheck.Enabled = False
         Else
             PB_DP.Value = 100
             txtDUpdate.Text = txtDUpdate.Text & vbCrLf & "!!!! NEW VERSION !!!!"
+            ' Stopped before the box, as the timer would go on ticking while it is open.
+            vCheck.Enabled = False
             Dim return1 As MsgBoxResult = MsgBox("New version has been detected." & vbCrLf & "Download?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "New version!")
             If return1 = MsgBoxResult.Yes Then
                 txtDUpdate.Text = txtDUpdate.Text & vbCrLf & "[Y] - Starting download..."
             End If
-            vCheck.Enabled = False
         End If
     End Sub
 

@@ -35,6 +35,16 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
+    Public Sub CheckAtStartWithoutTheVersionPageOffersNoNewVersion()
+        File.Delete(Path.Combine(site.Pages, "otrestarter_version.html"))
+        Using person As New Person(), form As main = StartTests.Open("True")
+            Person.WaitUntil(Function() form.txtDUpdate.Text.Contains("Could not load the version information."))
+            Assert.DoesNotContain("NEW VERSION", form.txtDUpdate.Text)
+            Assert.Empty(person.Boxes)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CheckForUpdateWhileTheStartCheckIsOnSaysItAlreadyRan()
         Using person As New Person(), form As main = StartTests.Open("True")
             form.TabControl1.SelectTab(form.TabPage4)
