@@ -136,11 +136,12 @@ CheckUpdate:
     End Sub
 
     Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage3.Enter
-        ' This reloads the saved values whenever focus enters the group from outside, replacing text
-        ' typed earlier but not yet saved. It follows the Settings tab, which holds only this group:
-        ' Mono raises the group's own Enter at every move between its boxes.
+        ' This loads the saved values the first time the Settings tab, which holds only this group, is
+        ' entered (Mono raises the group's own Enter at every move between its boxes). It then stops,
+        ' so a later return keeps text typed but not yet saved.
         txtSName.Text = My.Settings.SName
         txtSFolder.Text = My.Settings.SFolder
+        RemoveHandler TabPage3.Enter, AddressOf GroupBox1_Enter
     End Sub
 
     Private Sub TabPage3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage3.Click
