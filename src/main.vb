@@ -286,11 +286,11 @@ CheckUpdate:
     Private Sub Res2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Res2.Tick
         ' Exact text match against the clock label, so the entered time must be typed in the same
         ' form the label shows. Time and Res2 keep the default 100 ms interval, so the match holds
-        ' for about ten ticks within that second.
-        If txtSetRes.Text = TimeLB.Text Then
+        ' for about ten ticks within that second: only the first of them restarts the server.
+        Static restarted As Boolean
+        If txtSetRes.Text = TimeLB.Text And Not restarted Then
+            restarted = True
             IsRunning(My.Settings.SName, True)
-            ' Guarded by the running check, so repeated ticks in the matching second do not start
-            ' a second copy when the first launch succeeded.
             If IsRunning(My.Settings.SName, False) = False Then
                 Shell(My.Settings.SName, AppWinStyle.NormalFocus)
             End If
@@ -299,6 +299,8 @@ CheckUpdate:
                 Res2.Enabled = False
                 MsgBox("OTRestarter Deactivated Auto-Restart", MsgBoxStyle.Information, "Deactivated")
             End If
+        ElseIf txtSetRes.Text <> TimeLB.Text Then
+            restarted = False
         End If
     End Sub
 

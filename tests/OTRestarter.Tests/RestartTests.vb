@@ -65,7 +65,10 @@ Public Class RestartTests
             Person.WaitUntil(Function() Servers().Length = 1)
             Dim first As Integer = Servers()(0).Id
             Person.WaitUntil(Function() Servers().Any(Function(server) server.Id <> first), 6)
+            Dim restarted As Integer = Servers()(0).Id
             Pause(1.5)
+            ' Restarted once: the later ticks within the set second leave the new server running.
+            Assert.Equal(restarted, Servers().Single().Id)
             Assert.Equal(withoutDeactivating, form.Res2.Enabled)
             Assert.Equal(If(withoutDeactivating, "Deactivate Restarter", "Activate Restarter"), form.cmdRActivate.Text)
             Assert.Equal(If(withoutDeactivating, 1, 2), person.Boxes.Count)
