@@ -287,9 +287,8 @@ CheckUpdate:
         ' Exact text match against the clock label, so the entered time must be typed in the same
         ' form the label shows. Time and Res2 keep the default 100 ms interval, so the match holds
         ' for about ten ticks within that second: only the first of them restarts the server.
-        Static restarted As Boolean
-        If txtSetRes.Text = TimeLB.Text And Not restarted Then
-            restarted = True
+        Static matchedBefore As Boolean
+        If txtSetRes.Text = TimeLB.Text And Not matchedBefore Then
             IsRunning(My.Settings.SName, True)
             If IsRunning(My.Settings.SName, False) = False Then
                 Shell(My.Settings.SName, AppWinStyle.NormalFocus)
@@ -299,9 +298,8 @@ CheckUpdate:
                 Res2.Enabled = False
                 MsgBox("OTRestarter Deactivated Auto-Restart", MsgBoxStyle.Information, "Deactivated")
             End If
-        ElseIf txtSetRes.Text <> TimeLB.Text Then
-            restarted = False
         End If
+        matchedBefore = txtSetRes.Text = TimeLB.Text
     End Sub
 
     Private Sub Time_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Time.Tick
