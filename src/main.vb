@@ -83,7 +83,7 @@ CheckUpdate:
     End Sub
 
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFaq1.Click
+    Private Sub cmdFaq1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFaq1.Click
         MsgBox("Restart without deactivating :" & vbCrLf & _
                "This is used for 24/7 servers that" & vbCrLf & _
                "want to restart multiple times at this" & vbCrLf & _
@@ -127,7 +127,7 @@ CheckUpdate:
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSite1.Click
+    Private Sub cmdSite1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSite1.Click
         Dim wb As New WebBrowser
         wb.Name = "WB"
         ' A target frame name that matches no frame opens the page in a separate window, so this
@@ -135,13 +135,13 @@ CheckUpdate:
         wb.Navigate("http://www.telrebex.example", "1")
     End Sub
 
-    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage3.Enter
+    Private Sub TabPage3_FirstEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage3.Enter
         ' This loads the saved values the first time the Settings tab, which holds only this group, is
         ' entered (Mono raises the group's own Enter at every move between its boxes). It then stops,
         ' so a later return keeps text typed but not yet saved.
         txtSName.Text = My.Settings.SName
         txtSFolder.Text = My.Settings.SFolder
-        RemoveHandler TabPage3.Enter, AddressOf GroupBox1_Enter
+        RemoveHandler TabPage3.Enter, AddressOf TabPage3_FirstEnter
     End Sub
 
     Private Sub TabPage3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage3.Click
@@ -170,7 +170,7 @@ CheckUpdate:
         Me.SetBounds(x, y, 469, 170 + 163)
     End Sub
 
-    Private Sub TabPage4_Enter1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage4.Enter
+    Private Sub TabPage4_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage4.Enter
         Dim y As String = Me.Bounds.Y
         Dim x As String = Me.Bounds.X
         ' 170 + 178 = 348 leaves room for the updater log and its button.
@@ -222,7 +222,7 @@ CheckUpdate:
         wb2.Navigate("http://calrarel.example/otrestarter.htm", "4")
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveS.Click
+    Private Sub cmdSaveS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSaveS.Click
         My.Settings.SFolder = txtSFolder.Text
         My.Settings.SName = txtSName.Text
         ' Saved as text because the startup check compares strings.
@@ -234,7 +234,7 @@ CheckUpdate:
         MsgBox("Saved Settings!", MsgBoxStyle.Information, "Save Settings")
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         SFolder.ShowDialog()
     End Sub
 
@@ -306,7 +306,7 @@ CheckUpdate:
         TimeLB.Text = TimeOfDay
     End Sub
 
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         MsgBox("Restarting Modes : " & vbCrLf & "There is two restarting modes. Auto-Restarting and Timing-Auto Restarting" & vbCrLf & "_" & vbCrLf & "Auto-Restarting is for people who want to restart the server as soon as" & vbCrLf & "it crashes, Good for unstable servers." & vbCrLf & "_" & vbCrLf & "Auto-Timing Restarting is for people who want to restart at decided time" & vbCrLf & "For example, clean the server at a specified time, and save it.", MsgBoxStyle.Information, "F.A.Q #6")
     End Sub
 
