@@ -39,7 +39,7 @@ Public Class main
         ' A saved server path counts as configured and skips the warning.
         If tst <> "" Then GoTo LoadSettings
 ' Reached both when no path is saved and from the CBool branch below.
-S:
+AskToConfigure:
         If MsgBox("Running without making settings could cause serious problems!" & vbCrLf & "  " & vbCrLf & _
                 "Would you like to configure OTRestarter now?", MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation, "Warning!") = MsgBoxResult.Yes Then
             TabControl1.SelectTab(TabPage3)
@@ -59,7 +59,7 @@ LoadSettings:
             cb_CHUPDSTRT.Checked = True
         Else
             If CBool(TSU) Then
-                GoTo S
+                GoTo AskToConfigure
             End If
             cb_CHUPDSTRT.Checked = False
         End If
