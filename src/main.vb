@@ -2,12 +2,9 @@ Public Class main
 
     Private Sub cmdFDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFDown.Click
 
-        ' Bounds values pass through String and are converted back to Integer by SetBounds.
-        Dim y As String = Me.Bounds.Y
-        Dim x As String = Me.Bounds.X
         ' 170 + 163 = 333 pixels tall shows the tab control. The collapsed height is 170 - 23 =
         ' 147, which shows only the banner and the toggle button.
-        Me.SetBounds(x, y, 469, 170 + 163)
+        Me.SetBounds(Me.Bounds.X, Me.Bounds.Y, 469, 170 + 163)
         cmdFDown.Visible = False
         cmdfUP.Visible = True
 
@@ -15,9 +12,7 @@ Public Class main
 
     Private Sub cmdfUP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdfUP.Click
 
-        Dim y As String = Me.Bounds.Y
-        Dim x As String = Me.Bounds.X
-        Me.SetBounds(x, y, 469, 170 - 23)
+        Me.SetBounds(Me.Bounds.X, Me.Bounds.Y, 469, 170 - 23)
         cmdFDown.Visible = True
         cmdfUP.Visible = False
 
@@ -25,9 +20,7 @@ Public Class main
 
 
     Private Sub main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim y As String = Me.Bounds.Y
-        Dim x As String = Me.Bounds.X
-        Me.SetBounds(x, y, 469, 170 - 23)
+        Me.SetBounds(Me.Bounds.X, Me.Bounds.Y, 469, 170 - 23)
         ' Group enablement must follow the radio buttons at startup, because CheckedChanged does
         ' not fire for the designer default.
         If RB_TimeR.Checked = True Then
@@ -35,15 +28,14 @@ Public Class main
         Else
             GB_TimeR.Enabled = False
         End If
-        Dim tst As String = My.Settings.SFolder
         ' A saved server path counts as configured and skips the warning.
-        If tst <> "" Then GoTo LoadSettings
+        If My.Settings.SFolder <> "" Then GoTo LoadSettings
 ' Reached both when no path is saved and from the CBool branch below.
 AskToConfigure:
         If MsgBox("Running without making settings could cause serious problems!" & vbCrLf & "  " & vbCrLf & _
                 "Would you like to configure OTRestarter now?", MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation, "Warning!") = MsgBoxResult.Yes Then
             TabControl1.SelectTab(TabPage3)
-            Me.SetBounds(x, y, 469, 170 + 163)
+            Me.SetBounds(Me.Bounds.X, Me.Bounds.Y, 469, 170 + 163)
             cmdFDown.Visible = False
             cmdfUP.Visible = True
         Else : MsgBox("PROGRAM SHUTDOWN : NO SETTINGS CONFIGURED", MsgBoxStyle.Exclamation, "ERROR!")
@@ -158,23 +150,17 @@ CheckUpdate:
     End Sub
 
     Private Sub TabPage2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage2.Enter
-        Dim y As String = Me.Bounds.Y
-        Dim x As String = Me.Bounds.X
-        Me.SetBounds(x, y, 469, 170 + 163)
+        Me.SetBounds(Me.Bounds.X, Me.Bounds.Y, 469, 170 + 163)
     End Sub
 
 
     Private Sub TabPage1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage1.Enter
-        Dim y As String = Me.Bounds.Y
-        Dim x As String = Me.Bounds.X
-        Me.SetBounds(x, y, 469, 170 + 163)
+        Me.SetBounds(Me.Bounds.X, Me.Bounds.Y, 469, 170 + 163)
     End Sub
 
     Private Sub TabPage4_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage4.Enter
-        Dim y As String = Me.Bounds.Y
-        Dim x As String = Me.Bounds.X
         ' 170 + 178 = 348 leaves room for the updater log and its button.
-        Me.SetBounds(x, y, 469, 170 + 178)
+        Me.SetBounds(Me.Bounds.X, Me.Bounds.Y, 469, 170 + 178)
     End Sub
 
     Private Sub GroupBox2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox2.Enter
@@ -210,8 +196,7 @@ CheckUpdate:
             txtDUpdate.Text = txtDUpdate.Text & vbCrLf & "!!!! NEW VERSION !!!!"
             ' Stopped before the box, as the timer would go on ticking while it is open.
             vCheck.Enabled = False
-            Dim return1 As MsgBoxResult = MsgBox("New version has been detected." & vbCrLf & "Download?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "New version!")
-            If return1 = MsgBoxResult.Yes Then
+            If MsgBox("New version has been detected." & vbCrLf & "Download?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "New version!") = MsgBoxResult.Yes Then
                 txtDUpdate.Text = txtDUpdate.Text & vbCrLf & "[Y] - Starting download..."
             End If
         End If
